@@ -10,7 +10,9 @@ Public Class Form1
         Dim ofd As New OpenFileDialog
 
         If ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Dim oldImage As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(ofd.FileName)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
